@@ -1,0 +1,3 @@
+Public Class main
+
+End Class

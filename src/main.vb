@@ -8,6 +8,19 @@ Public Class main
         readok.ShowDialog()
     End Sub
 
+    Private Sub 保存ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 保存ToolStripMenuItem.Click
+        ' An entry without a file gets one, offered under today's date as readok does.
+        If Label6.Text = "" Then
+            SaveFileDialog1.FileName = DateString
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                Exit Sub
+            End If
+            Label6.Text = SaveFileDialog1.FileName
+        End If
+        ' The format that readok reads: its six characters and five more, then date, title and body.
+        System.IO.File.WriteAllText(Label6.Text, "あっさり日記Ver.1" & vbCrLf & TextBox1.Text & vbCrLf & TextBox2.Text & vbCrLf & RichTextBox1.Text)
+    End Sub
+
     Private Sub 終了ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終了ToolStripMenuItem.Click
         Me.Close()
     End Sub

@@ -95,4 +95,35 @@ Public Class DiaryTests
         Assert.True(Forms.main.Visible)
     End Sub
 
+    <Fact>
+    Public Sub SaveWritesTheEntryThatReadOkReadsBack()
+        Dim path As String = System.IO.Path.Combine(folder, DateString)
+        Fill("2026/12/15", "題", "一行目" & vbCrLf & "二行目" & vbCrLf & "三行目", path)
+        Forms.main.保存ToolStripMenuItem.PerformClick()
+        Fill("", "", "", "")
+        Forms.main.OpenFileDialog1.InitialDirectory = folder
+        Answer(Function(f) Forms.readok.OK_Button, Function(f) f.AcceptButton)
+        Forms.main.開くToolStripMenuItem.PerformClick()
+        Assert.Empty(pending)
+        AssertEntry("2026/12/15", "題", "一行目" & vbCrLf & "二行目" & vbCrLf & "三行目", path)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsksForAFileWhenTheEntryHasNone()
+        Dim path As String = System.IO.Path.Combine(folder, DateString)
+        Fill("2026/12/15", "題", "本文", "")
+        Forms.main.SaveFileDialog1.InitialDirectory = folder
+        Answer(Function(f) f.CancelButton)
+        Forms.main.保存ToolStripMenuItem.PerformClick()
+        Assert.Empty(pending)
+        Assert.Equal("", Forms.main.Label6.Text)
+        Assert.False(System.IO.File.Exists(path))
+
+        Answer(Function(f) f.AcceptButton)
+        Forms.main.保存ToolStripMenuItem.PerformClick()
+        Assert.Empty(pending)
+        Assert.Equal(path, Forms.main.Label6.Text)
+        Assert.True(System.IO.File.Exists(path))
+    End Sub
+
 End Class

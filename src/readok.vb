@@ -16,24 +16,24 @@ Public Class readok
         End If
         If Mid(referencedfile, 1, 6) = "あっさり日記" Then
             Dim referencedlen As Long = Len(referencedfile)
-            Dim sonkei As Integer
-            ' Lines end in CR LF and the date starts at index 13. Taking sonkei − 14 characters
+            Dim dateend As Integer
+            ' Lines end in CR LF and the date starts at index 13. Taking dateend − 14 characters
             ' drops the CR: a 10-character date at indices 13–22 puts LF at 24, giving 10.
-            For sonkei = 13 To referencedlen - 1
-                If referencedfile(sonkei) = ControlChars.Lf Then
+            For dateend = 13 To referencedlen - 1
+                If referencedfile(dateend) = ControlChars.Lf Then
                     Exit For
                 End If
-            Next sonkei
-            main.TextBox1.Text = Mid(System.IO.File.ReadAllText(main.OpenFileDialog1.FileName), 14, sonkei - 14)
-            Dim title As Integer
-            For title = sonkei + 1 To referencedlen - 1
-                If referencedfile(title) = ControlChars.Lf Then
+            Next dateend
+            main.TextBox1.Text = Mid(System.IO.File.ReadAllText(main.OpenFileDialog1.FileName), 14, dateend - 14)
+            Dim titleend As Integer
+            For titleend = dateend + 1 To referencedlen - 1
+                If referencedfile(titleend) = ControlChars.Lf Then
                     Exit For
                 End If
-            Next title
-            main.TextBox2.Text = Mid(System.IO.File.ReadAllText(main.OpenFileDialog1.FileName), sonkei + 2, title - sonkei - 2)
+            Next titleend
+            main.TextBox2.Text = Mid(System.IO.File.ReadAllText(main.OpenFileDialog1.FileName), dateend + 2, titleend - dateend - 2)
             ' Mid stops at the end of the text, so this overlong length takes the whole rest.
-            main.RichTextBox1.Text = Mid(System.IO.File.ReadAllText(main.OpenFileDialog1.FileName), title + 2, referencedlen - title + 1)
+            main.RichTextBox1.Text = Mid(System.IO.File.ReadAllText(main.OpenFileDialog1.FileName), titleend + 2, referencedlen - titleend + 1)
             main.Label6.Text = main.OpenFileDialog1.FileName
         Else
             MsgBox("このファイルは「あっさり日記」の互換ファイルではありません。または「あっさり日記」の新しいバージョンのファイルの可能性があり、読み込む事ができませんでした。")

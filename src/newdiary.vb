@@ -5,7 +5,7 @@ Public Class newdiary
         Me.Close()
     End Sub
 
-    Private Sub OK_Button_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
         ' Close doesn't stop this handler. Blanking Label6, which holds the loaded path, detaches
